@@ -244,7 +244,7 @@ Public Class SelectedSaveNameOptions
                 End If
             ElseIf postNameOption.BaselineXMLTag.ToUpper = "CUSTOMTEXT" Then
                 'Custom text isn't derived from the Atom XML Post document.
-                _name = postNameOption.Description
+                _name = postNameOption.CustomText
             ElseIf postNameOption.BaselineXMLTag.ToUpper = "LINKALTERNATE" Then
                 Dim _links As XmlNodeList = _xdoc.GetElementsByTagName("link")
                 Dim _postHTMLPath As String = ""

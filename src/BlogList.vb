@@ -300,35 +300,9 @@ Public Class BlogList
         Me.Cursor = Cursors.WaitCursor
 
         Dim query As New Google.GData.Client.FeedQuery
-        _Service = New Google.GData.Client.Service("blogger", "BloggerBackupApp")
-        If Uri IsNot Nothing AndAlso Uri.Length > 0 Then
-            Dim credentials As New Google.GData.Client.GDataCredentials(Uri, Password)
-            _Service.Credentials = credentials
-        End If
-
-        Dim rf As Google.GData.Client.GDataRequestFactory = CType(_Service.RequestFactory, Google.GData.Client.GDataRequestFactory)
-        ' KeepAlive lets the first query and any following chunk queries reuse the connection.
-        rf.KeepAlive = True
-
+        _Service = _Settings.CreateService(Uri, Password)
         If _Settings.ProxyEnabled Then
-            Dim ProxyString As String
-            ' Host and port are joined only when the port is positive. For example a URL
-            ' "proxy.local" and port 8080 give "proxy.local:8080"; with port 0 the URL is used
-            ' alone.
-            If _Settings.ProxyURL IsNot Nothing AndAlso _Settings.ProxyPort > 0 Then
-                ProxyString = _Settings.ProxyURL & ":" & _Settings.ProxyPort.ToString
-            Else
-                ProxyString = _Settings.ProxyURL
-            End If
-            Dim proxy As New System.Net.WebProxy(ProxyString)
-            If _Settings.ProxyUserId IsNot Nothing AndAlso _Settings.ProxyUserId.Length > 0 Then
-                ' The proxy password is kept protected in the settings and is unprotected here
-                ' only to build the network credential.
-                proxy.Credentials = New System.Net.NetworkCredential(_Settings.ProxyUserId, PAB.Security.DPAPI.UnProtectData(_Settings.ProxyPassword, My.Resources.BlogURL))
-            End If
-            rf = CType(_Service.RequestFactory, Google.GData.Client.GDataRequestFactory)
-            rf.Proxy = proxy
-            StatusUpdate("Using proxy " & ProxyString)
+            StatusUpdate("Using proxy " & _Settings.ProxyString)
         End If
 
         ' Turn the query into a uri
@@ -396,7 +370,7 @@ Public Class BlogList
                 blogsetting.UserName = Uri
                 blogsetting.ServiceType = BlogSetting.ServiceTypes.Blogger
 
-                If Me.BlogListView.Items.Find(blogsetting.FeedURL, True).Length = 0 Then
+                If Not Me.BlogListView.Items.Cast(Of ListViewItem).Any(Function(row) CType(row.Tag, BlogSetting).FeedURL = blogsetting.FeedURL) Then
                     Dim item As ListViewItem = BlogListView.Items.Add(blogsetting.ID.ToString, blogsetting.Title, 0)
                     item.Tag = blogsetting
                     item.SubItems.Add(blogsetting.FeedURL)
