@@ -64,6 +64,7 @@ Public Class BackUpTests
 
     <Fact()> _
     Public Sub BackUpWithoutAFolderOnlyAsksForOne()
+        BloggerBackup.My.Settings.LastSettingsSavePath = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)
         Using mainWindow As New BloggerBackup.MainForm
             Using driver As New DialogDriver(Sub(f)
                                                  mainWindow.BackupFolderPicker.SelectedPath = ""
