@@ -331,8 +331,8 @@ Public Class BlogList
             _log.Info("Found " & atomFeed.Entries.Count.ToString & " blogs")
         End If
 
-        ' Results arrive in chunks. The loop ends when a page has no entries or NextChunk is
-        ' Nothing.
+        ' Results arrive in chunks. The loop ends when a page has no entries, NextChunk is
+        ' Nothing or the next chunk cannot be read.
         While Not atomFeed Is Nothing AndAlso atomFeed.Entries.Count > 0
 
             ' Iterate thru the blogs and add them to the list.
@@ -383,6 +383,7 @@ Public Class BlogList
             If atomFeed.NextChunk IsNot Nothing Then
                 query.Uri = New System.Uri(atomFeed.NextChunk)
                 StatusUpdate("Getting next chunk")
+                atomFeed = Nothing
 
                 Try
                     ' Make the query

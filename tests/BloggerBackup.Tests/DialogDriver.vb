@@ -3,7 +3,7 @@
 ''' <summary>
 ''' Answers the windows a test opens: each step runs, in order, on the next form that shows
 ''' (message boxes included), inside that form's own message loop. A failing step, or a minute
-''' without the next window, closes every form, and Dispose reports it.
+''' gone by, closes every form, and Dispose reports it.
 ''' </summary>
 Friend Class DialogDriver
     Implements IDisposable
@@ -27,8 +27,8 @@ Friend Class DialogDriver
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _timer.Tick
-        If Now > Me._deadline AndAlso Me._steps.Count > 0 Then
-            Me.Fail(New TimeoutException("No window for the next step"))
+        If Now > Me._deadline Then
+            Me.Fail(New TimeoutException("The windows were not answered in time"))
         End If
         Dim shown As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso Not Me._seen.Contains(f))
         If shown Is Nothing OrElse Me._steps.Count = 0 Then
