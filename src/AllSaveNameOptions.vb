@@ -92,11 +92,10 @@ Public Class AllSaveNameOptions
                                               2, _
                                               "dd", _
                                               "published"))
-        ' "hh" is a 12-hour clock with no AM/PM marker, so 1 AM and 1 PM both give "01".
         _postNameOptions.Add(New NameOption("Post Published-Hour", _
                                               "The hour the post was published", _
                                               4, _
-                                              "hh", _
+                                              "HH", _
                                               "published"))
         _postNameOptions.Add(New NameOption("Post Published-Minute", _
                                               "The minute the post was published", _
@@ -121,7 +120,7 @@ Public Class AllSaveNameOptions
         _postNameOptions.Add(New NameOption("Post Updated-Hour", _
                                               "The hour the post was last updated", _
                                               4, _
-                                              "hh", _
+                                              "HH", _
                                               "updated"))
         _postNameOptions.Add(New NameOption("Post Updated-Minute", _
                                               "The minute the post was last updated", _
@@ -240,7 +239,7 @@ Public Class SelectedSaveNameOptions
                 If _xdoc.GetElementsByTagName("title").Count > 0 Then
                     _name = _xdoc.GetElementsByTagName("title").Item(0).InnerText
                 Else
-                    _name = "NoTitle-" & CDate(_xdoc.GetElementsByTagName("published").Item(0).InnerText).ToString("yyyyMMddhhmmss")
+                    _name = "NoTitle-" & CDate(_xdoc.GetElementsByTagName("published").Item(0).InnerText).ToString("yyyyMMddHHmmss")
                 End If
             ElseIf postNameOption.BaselineXMLTag.ToUpper = "CUSTOMTEXT" Then
                 'Custom text isn't derived from the Atom XML Post document.
@@ -251,7 +250,7 @@ Public Class SelectedSaveNameOptions
 
                 ' The first link with rel="alternate" wins.
                 For Each _link As XmlNode In _links
-                    If _link.Attributes("rel").InnerText = "alternate" Then
+                    If _link.Attributes("rel") IsNot Nothing AndAlso _link.Attributes("rel").InnerText = "alternate" Then
                         _postHTMLPath = _link.Attributes("href").InnerText
 
                         Exit For

@@ -50,12 +50,12 @@ Public Class AllSaveOptions
         _postNameOptions.Add(New NameOption("Post Published-Day", "The day the post was published", 2, "dd", "published"))
         ' hh is the 12-hour clock, so 14:05 and 02:05 both give 02. In these formats mm means
         ' minutes and MM means months.
-        _postNameOptions.Add(New NameOption("Post Published-Hour", "The hour the post was published", 4, "hh", "published"))
+        _postNameOptions.Add(New NameOption("Post Published-Hour", "The hour the post was published", 4, "HH", "published"))
         _postNameOptions.Add(New NameOption("Post Published-Minute", "The minute the post was published", 2, "mm", "published"))
         _postNameOptions.Add(New NameOption("Post Updated-Year", "The year the post was last updated", 4, "yyyy", "updated"))
         _postNameOptions.Add(New NameOption("Post Updated-Month", "The month the post was last updated", 2, "MM", "updated"))
         _postNameOptions.Add(New NameOption("Post Updated-Day", "The day the post was last updated", 2, "dd", "updated"))
-        _postNameOptions.Add(New NameOption("Post Updated-Hour", "The hour the post was last updated", 4, "hh", "updated"))
+        _postNameOptions.Add(New NameOption("Post Updated-Hour", "The hour the post was last updated", 4, "HH", "updated"))
         _postNameOptions.Add(New NameOption("Post Updated-Minute", "The minute the post was last updated", 2, "mm", "updated"))
         _postNameOptions.Add(New NameOption("Post Updated-ISO8601", "The date and time the post was last updated, formated as an ISO8601 date", 15, "yyyyMMddTHHmmss", "updated"))
         _postNameOptions.Add(New NameOption("_", "Underscore", 1, "", "customtext", "_"))

@@ -80,12 +80,12 @@ Public Class SelectedSaveOptions
             If postoption.BaselineXMLTag.ToUpper = "TITLE" Then
                 thisSegment = xmlDoc.GetElementsByTagName("title").Item(0).InnerText
             ElseIf postoption.BaselineXMLTag.ToUpper = "CUSTOMTEXT" Then
-                thisSegment = postoption.Description
+                thisSegment = postoption.CustomText
             ElseIf postoption.BaselineXMLTag.ToUpper = "LINKALTERNATE" Then
                 Dim links As XmlNodeList = xmlDoc.GetElementsByTagName("link")
                 Dim alternateLink As String = ""
                 For Each alink As XmlNode In links
-                    If alink.Attributes.Item("rel").InnerText = "alternate" Then
+                    If alink.Attributes.Item("rel") IsNot Nothing AndAlso alink.Attributes.Item("rel").InnerText = "alternate" Then
                         alternateLink = alink.Attributes.Item("href").InnerText
                         Exit For
                     End If

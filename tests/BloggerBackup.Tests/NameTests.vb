@@ -1,10 +1,10 @@
 Public Class NameTests
 
     ''' <summary>
-    ''' An Atom entry published 2009-03-07 14:03:09, with a comments link before its page's link.
+    ''' An Atom entry published 2009-03-07 14:03:09, with a link without rel and a comments link before its page's link.
     ''' </summary>
     Private Shared Function Entry(ByVal title As String) As MemoryStream
-        Return New MemoryStream(Text.Encoding.UTF8.GetBytes("<entry xmlns=""http://www.w3.org/2005/Atom""><published>2009-03-07T14:03:09</published>" & title & "<link rel=""replies"" href=""http://b.blogspot.com/feeds/1/comments"" /><link rel=""alternate"" href=""http://b.blogspot.com/2009/03/my-post.html"" /></entry>"))
+        Return New MemoryStream(Text.Encoding.UTF8.GetBytes("<entry xmlns=""http://www.w3.org/2005/Atom""><published>2009-03-07T14:03:09</published>" & title & "<link href=""http://b.blogspot.com/feeds/1/self"" /><link rel=""replies"" href=""http://b.blogspot.com/feeds/1/comments"" /><link rel=""alternate"" href=""http://b.blogspot.com/2009/03/my-post.html"" /></entry>"))
     End Function
 
     Private Shared Function Chosen(ByVal folder As String(), ByVal post As String()) As SelectedSaveNameOptions
@@ -30,7 +30,7 @@ Public Class NameTests
 
     <Fact()> _
     Public Sub PostWithoutTitleIsNamedAfterItsPublishedTime()
-        Assert.Equal("NoTitle-20090307020309", Chosen({}, {"Post Title"}).GetPostFileName(Entry("")))
+        Assert.Equal("NoTitle-20090307140309", Chosen({}, {"Post Title"}).GetPostFileName(Entry("")))
     End Sub
 
 End Class
