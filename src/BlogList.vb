@@ -210,12 +210,10 @@ Public Class BlogList
             Return
         End If
 
-        ' Same removal as DeleteBlog, but it also clears the dirty flag. The settings change
-        ' happens at once, not when OK is pressed.
+        ' Same removal as DeleteBlog. The settings change happens at once, not when OK is pressed.
         For Each item As ListViewItem In Me.BlogListView.SelectedItems
             Me._Settings.BlogSettings.Remove(CType(item.Tag, BlogSetting))
             Me.BlogListView.Items.Remove(item)
-            Me._ManualEntryDirty = False
         Next
 
         e.Handled = True
@@ -227,7 +225,7 @@ Public Class BlogList
             Return
         End If
 
-        If Not Me.BloggerBlogTextBox.Text.StartsWith("http://", StringComparison.OrdinalIgnoreCase) Then
+        If Not Me.BloggerBlogTextBox.Text.StartsWith("http://", StringComparison.OrdinalIgnoreCase) AndAlso Not Me.BloggerBlogTextBox.Text.StartsWith("https://", StringComparison.OrdinalIgnoreCase) Then
             Me.BloggerBlogTextBox.Text = "http://" & Me.BloggerBlogTextBox.Text
         End If
         If Me.BloggerBlogTextBox.Text.EndsWith("/") Then
@@ -445,6 +443,7 @@ Public Class BlogList
                     Exit For
                 End If
             Next
+            StatusUpdate("")
 
         Catch ex As Exception
             StatusUpdate("Error reading page, " & ex.Message)
@@ -452,7 +451,6 @@ Public Class BlogList
         End Try
 
         Me.Cursor = Cursors.Default
-        StatusUpdate("")
 
     End Sub
 

@@ -100,13 +100,16 @@ Public Class BlogListTests
 
     <Fact()> _
     Public Sub ManualEntryFindsFeedAddsUpdatesAndGuardsPendingEntry()
-        Dim found As String = Nothing, loaded As String = Nothing, kept As String = Nothing
+        Dim found As String = Nothing, loaded As String = Nothing, kept As String = Nothing, secure As String = Nothing
         Dim empty As Integer = -1, updated As String() = Nothing, sameSetting As Boolean, stayedOpen As Boolean
         Dim shown As List(Of String) = Run(
             Sub(d)
                 d.TabControl1.SelectedIndex = 1
                 d.AddBlogButton.PerformClick()
                 empty = d.BlogListView.Items.Count
+                d.BloggerBlogTextBox.Text = "https://127.0.0.1/blogs/1001/"
+                Raise(d.BloggerBlogTextBox, "OnLeave", EventArgs.Empty)
+                secure = d.BloggerBlogTextBox.Text
                 d.BloggerBlogTextBox.Text = "127.0.0.1:" & _server.Port & "/blogs/1001/"
                 Raise(d.BloggerBlogTextBox, "OnLeave", EventArgs.Empty)
                 d.GetFeedURLButton.PerformClick()
@@ -138,6 +141,7 @@ Public Class BlogListTests
         Dim blog As String = Url("/blogs/1001"), feed As String = Url("/feeds/1001/posts/default")
         Assert.Equal("Please enter a Title for this blog", shown(1))
         Assert.Equal(0, empty)
+        Assert.Equal("https://127.0.0.1/blogs/1001", secure)
         Assert.Equal(blog & " " & feed, found)
         Assert.Equal("Garden " & blog & " " & feed, loaded)
         Assert.Equal({"Jane's Garden|" & feed & "|"}, updated)
