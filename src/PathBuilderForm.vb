@@ -205,12 +205,11 @@ Public Class PathBuilderForm
         End Try
         Dim exampleString As New System.Text.StringBuilder
         For Each filePath As String In filePaths
-            ' Both GetPath and GetPostFileName read from this one stream, which is closed only
-            ' after both return.
-            Dim fileStream As New IO.FileStream(filePath, IO.FileMode.Open)
-            exampleString.AppendLine(IO.Path.Combine(selectedOptions.GetPath("Example Blog Title", _BackupPath, fileStream), selectedOptions.GetPostFileName(fileStream) & ".xml"))
-            fileStream.Close()
-            fileStream.Dispose()
+            ' Both GetPath and GetPostFileName read from this one stream, which is closed after
+            ' both return or either throws.
+            Using fileStream As New IO.FileStream(filePath, IO.FileMode.Open)
+                exampleString.AppendLine(IO.Path.Combine(selectedOptions.GetPath("Example Blog Title", _BackupPath, fileStream), selectedOptions.GetPostFileName(fileStream) & ".xml"))
+            End Using
         Next
         Me.ExampleTextBox.Text = exampleString.ToString()
         _log.Info("End ShowExample")
