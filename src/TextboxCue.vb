@@ -85,7 +85,7 @@ Partial Public Class TextboxCue
         Set(ByVal value As String)
             _textPrompt = value
 
-            If (Me.UsePrompt AndAlso Not String.IsNullOrEmpty(_textPrompt)) Then
+            If Me.UsePrompt Then
                 Me.Text = value
             End If
         End Set
