@@ -281,10 +281,10 @@ Public Class BlogList
 
     Private Sub GetBlogsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetBlogsButton.Click
         Dim bloggerURL As String = My.Resources.Blogger30FeedsURL
-        Dim Uri As String = Me.UserIDTextBox.Text
+        Dim userID As String = Me.UserIDTextBox.Text
         Dim Password As String = Me.PasswordTextbox.Text
 
-        If Uri Is Nothing OrElse Uri.Length = 0 Then
+        If userID Is Nothing OrElse userID.Length = 0 Then
             StatusUpdate("A User ID is required")
             Me.UserIDTextBox.Focus()
             Return
@@ -298,7 +298,7 @@ Public Class BlogList
         Me.Cursor = Cursors.WaitCursor
 
         Dim query As New Google.GData.Client.FeedQuery
-        _Service = _Settings.CreateService(Uri, Password)
+        _service = _Settings.CreateService(userID, Password)
         If _Settings.ProxyEnabled Then
             StatusUpdate("Using proxy " & _Settings.ProxyString)
         End If
@@ -311,13 +311,13 @@ Public Class BlogList
         Dim atomFeed As Google.GData.Client.AtomFeed = Nothing
         Try
             'Query the Users blogs
-            atomFeed = _Service.Query(query)
+            atomFeed = _service.Query(query)
         Catch reqex As Google.GData.Client.GDataRequestException
             MsgBox("Error connecting to Blogger or the UserID/Password are not correct")
             _log.Error("Error connecting to Blogger or the UserID/Password are not correct", reqex)
         Catch ex As Exception
             MsgBox("Error " & ex.Message)
-            _log.[Error]("Error", ex)
+            _log.Error("Error", ex)
         End Try
 
         ' Also Nothing after either Catch above, so a failed login shows both the error box and
@@ -365,7 +365,7 @@ Public Class BlogList
 
                 blogsetting.Title = entry.Title.Text
                 ' Blogs found by signing in are recorded under the user ID that was typed in.
-                blogsetting.UserName = Uri
+                blogsetting.UserName = userID
                 blogsetting.ServiceType = BlogSetting.ServiceTypes.Blogger
 
                 If Not Me.BlogListView.Items.Cast(Of ListViewItem).Any(Function(row) CType(row.Tag, BlogSetting).FeedURL = blogsetting.FeedURL) Then
@@ -385,13 +385,13 @@ Public Class BlogList
 
                 Try
                     ' Make the query
-                    atomFeed = _Service.Query(query)
+                    atomFeed = _service.Query(query)
                 Catch reqex As Google.GData.Client.GDataRequestException
                     MsgBox("Error connecting to Blogger or the UserID/Password are not correct")
                     _log.Error("Error connecting to Blogger or the UserID/Password are not correct", reqex)
                 Catch ex As Exception
                     MsgBox("Error " & ex.Message)
-                    _log.[Error]("Error", ex)
+                    _log.Error("Error", ex)
                 End Try
 
             Else
@@ -401,7 +401,7 @@ Public Class BlogList
 
         ' Saved even when no blogs were retrieved. ShowDialog overwrites it again from the text
         ' box when OK is pressed.
-        _Settings.DefaultUserName = Uri
+        _Settings.DefaultUserName = userID
 
         Me.Cursor = Cursors.Default
         StatusUpdate("Done")
@@ -460,7 +460,7 @@ Public Class BlogList
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ManualeEntry_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BlogTitleTextBox.TextChanged, BloggerFeedTextBox.TextChanged
+    Private Sub ManualEntry_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BlogTitleTextBox.TextChanged, BloggerFeedTextBox.TextChanged
         Me._ManualEntryDirty = True
     End Sub
 

@@ -5,7 +5,7 @@
 Public Class BloggerURLComboBoxItem
 
     Private _title As String
-    Private _uRL As String
+    Private _url As String
     Private _supportsCommentExtraction As Boolean
 
     Property Title() As String
@@ -19,10 +19,10 @@ Public Class BloggerURLComboBoxItem
 
     Property URL() As String
         Get
-            Return Me._uRL
+            Return Me._url
         End Get
         Set(ByVal value As String)
-            Me._uRL = value
+            Me._url = value
         End Set
     End Property
 
@@ -44,7 +44,7 @@ Public Class BloggerURLComboBoxItem
     ''' <param name="SupportsComments">True if the blog associated with this URL supports comment extraction, false otherwise.</param>
     Public Sub New(ByVal Title As String, ByVal URL As String, ByVal SupportsComments As Boolean)
         Me._title = Title
-        Me._uRL = URL
+        Me._url = URL
         Me._supportsCommentExtraction = SupportsComments
     End Sub
 

@@ -1,6 +1,6 @@
 Public Class LoginDialog
 
-    Public Overloads Function ShowDialog(ByVal owner As System.Windows.Forms.IWin32Window, ByRef Blog As BlogSetting, ByRef WorkingValue As String) As System.Windows.Forms.DialogResult
+    Public Overloads Function ShowDialog(ByVal owner As System.Windows.Forms.IWin32Window, ByRef Blog As BlogSetting, ByRef Password As String) As System.Windows.Forms.DialogResult
         Me.UserIDTextBox.Text = Blog.UserName
         ' Cleared so a password typed in an earlier showing is never prefilled.
         Me.PasswordTextBox.Text = ""
@@ -13,7 +13,7 @@ Public Class LoginDialog
         If Me.UserIDTextBox.Text.Length > 0 And Me.UserIDTextBox.Text <> Blog.UserName Then
             Blog.UserName = Me.UserIDTextBox.Text
         End If
-        WorkingValue = Me.PasswordTextBox.Text
+        Password = Me.PasswordTextBox.Text
 
         Return Windows.Forms.DialogResult.OK
     End Function

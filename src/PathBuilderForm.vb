@@ -111,9 +111,9 @@ Public Class PathBuilderForm
     Private Sub AddItems(ByVal selectListView As ListView, ByVal Options As List(Of NameOption))
         ' Items are appended in list order with no duplicate check. The Tag holds the NameOption
         ' that UpdateSelectedOptions reads back.
-        For Each option1 As NameOption In Options
-            Dim lvi As ListViewItem = selectListView.Items.Add(option1.Name)
-            lvi.Tag = option1
+        For Each nameOption As NameOption In Options
+            Dim lvi As ListViewItem = selectListView.Items.Add(nameOption.Name)
+            lvi.Tag = nameOption
         Next
     End Sub
 

@@ -21,10 +21,10 @@ Public Class SelectPathOptionDialog
             Me.PromptLabel.Text = "Pick the parts to add to each post's file name:"
         End If
 
-        For Each option1 As NameOption In options
-            Dim lvi As ListViewItem = Me.OptionsListView.Items.Add(option1.Name)
-            lvi.SubItems.Add(option1.Description)
-            lvi.Tag = option1
+        For Each nameOption As NameOption In options
+            Dim lvi As ListViewItem = Me.OptionsListView.Items.Add(nameOption.Name)
+            lvi.SubItems.Add(nameOption.Description)
+            lvi.Tag = nameOption
         Next
 
         Dim result As System.Windows.Forms.DialogResult = Me.ShowDialog(owner)
