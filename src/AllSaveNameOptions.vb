@@ -200,7 +200,7 @@ Public Class SelectedSaveNameOptions
             Else
                 ' Only the first element with this name in document order is used.
                 Dim _xmlValue As Date = CDate(_xdoc.GetElementsByTagName(folderNameOption.BaselineXMLTag).Item(0).InnerText)
-                _currValue = CDate(_xmlValue).ToString(folderNameOption.FormatString)
+                _currValue = _xmlValue.ToString(folderNameOption.FormatString)
             End If
 
             ' An empty value adds no folder level.

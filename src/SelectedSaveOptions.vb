@@ -118,10 +118,10 @@ Public Class SelectedSaveOptions
     ''' </summary>
     Private Function PrepareValueforFileSystem(ByVal Value As String) As String
         For Each ic As Char In Path.GetInvalidPathChars
-            Value = Value.Replace(CStr(ic), "_")
+            Value = Value.Replace(ic, "_")
         Next
         For Each ic As Char In Path.GetInvalidFileNameChars
-            Value = Value.Replace(CStr(ic), "_")
+            Value = Value.Replace(ic, "_")
         Next
         Return Value
     End Function

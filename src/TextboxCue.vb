@@ -103,10 +103,10 @@ Partial Public Class TextboxCue
             If _usePrompt Then
                 ' Each toggle builds a new Font: italic gray for the prompt, regular black for
                 ' input.
-                Me.Font = New Font(Me.Font.Name, CSng(Me.Font.Size), FontStyle.Italic)
+                Me.Font = New Font(Me.Font.Name, Me.Font.Size, FontStyle.Italic)
                 Me.ForeColor = Color.Gray
             Else
-                Me.Font = New Font(Me.Font.Name, CSng(Me.Font.Size), FontStyle.Regular)
+                Me.Font = New Font(Me.Font.Name, Me.Font.Size, FontStyle.Regular)
                 Me.ForeColor = Color.Black
             End If
         End Set
