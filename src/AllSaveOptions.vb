@@ -48,7 +48,7 @@ Public Class AllSaveOptions
         _postNameOptions.Add(New NameOption("Post Published-Year", "The year the post was published", 4, "yyyy", "published"))
         _postNameOptions.Add(New NameOption("Post Published-Month", "The month the post was published", 2, "MM", "published"))
         _postNameOptions.Add(New NameOption("Post Published-Day", "The day the post was published", 2, "dd", "published"))
-        ' hh is the 12-hour clock, so 14:05 and 02:05 both give 02. In these formats mm means
+        ' HH is the 24-hour clock, so 14:05 gives 14 and 02:05 gives 02. In these formats mm means
         ' minutes and MM means months.
         _postNameOptions.Add(New NameOption("Post Published-Hour", "The hour the post was published", 4, "HH", "published"))
         _postNameOptions.Add(New NameOption("Post Published-Minute", "The minute the post was published", 2, "mm", "published"))
